@@ -37,7 +37,7 @@ Public Class Form3
         Dim sFilePath As String = ".\data\uploads\" & s & ".png"
 
         'Bitmapオブジェクトに描画する
-        PictureBox2.Image.Save(sFilePath, System.Drawing.Imaging.ImageFormat.Png)
+        PictureBox2.Image.Save(sFilePath.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
         sImageFileName = s & ".png"
 
@@ -162,10 +162,10 @@ Public Class Form3
     Private Sub cmdBlogSave_Click(sender As Object, e As EventArgs) Handles cmdBlogSave.Click
 
         Dim s As String = Now.ToString("yyyyMMddHHmmss")
-        Dim sFilePath As String = ".\data\uploads\" & s & ".png"
+        Dim sFilePath As String = ".\data\uploads\" & s & "_s.png"
 
         'Bitmapオブジェクトに描画する
-        PictureBox3.Image.Save(sFilePath, System.Drawing.Imaging.ImageFormat.Png)
+        PictureBox3.Image.Save(sFilePath.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
         sImageFileName_s = s & "_s.png"
 

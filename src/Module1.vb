@@ -361,7 +361,7 @@ Module Module1
             Dim stReadLine As String = readData.ReadLine()
             Dim sKey() As String = stReadLine.Split(New Char() {":"c})
 
-            If sKey(0) = "2" And sCateID = sKey(2) Then
+            If sKey(0) = "2" AndAlso sCateID = sKey(2) Then
                 sSaveTmp = sKey(1)
                 Exit Do
             End If

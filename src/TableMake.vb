@@ -126,6 +126,9 @@ Public Class TableMake
     If Clipboard.ContainsText() = False Then
       Return
     End If
+    ' CellEnter keeps the current cell in edit mode; ending that edit first stops the final
+    ' EndEdit from writing the editor's old text over the pasted value.
+    gridTable.EndEdit()
 
     Dim reader As New StringReader(Clipboard.GetText())
     While reader.Peek() > -1

@@ -220,7 +220,8 @@ Public Class menuedit
         If ret = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
-        gridMenu.Rows.RemoveAt(gridMenu.CurrentCell.RowIndex)
+        ' Removed from the bound table, which SaveTblMenu writes; the grid follows it.
+        tblMenu.Rows.RemoveAt(gridMenu.CurrentCell.RowIndex)
 
         cmdClear.PerformClick()
         SaveTblMenu()
