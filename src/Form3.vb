@@ -37,6 +37,7 @@ Public Class Form3
         Dim sFilePath As String = ".\data\uploads\" & s & ".png"
 
         'Bitmapオブジェクトに描画する
+        ' GDI+ opens the path as given, so it gets the system's directory separators.
         PictureBox2.Image.Save(sFilePath.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
 
         sImageFileName = s & ".png"
