@@ -35,13 +35,58 @@ Public Class SettringTests
         Return shown
     End Function
 
+    ''' <summary>
+    ''' Starts LordaRix.exe in a domain of its own, with its own LordaRix.exe.config, which the test host does not
+    ''' read, and its user.config; job, run in that domain first, arms a step through OnceShown. Gives the step's result.
+    ''' </summary>
+    Private Shared Function Start(job As CrossAppDomainDelegate) As String()
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LordaRix.exe")
+        Dim d As AppDomain = AppDomain.CreateDomain("LordaRix.exe", Nothing,
+                                                    New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = exe & ".config"})
+        Try
+            d.DoCallBack(job)
+            d.ExecuteAssembly(exe)
+            If d.GetData("error") IsNot Nothing Then Throw New Exception(CStr(d.GetData("error")))
+            Return DirectCast(d.GetData("result"), String())
+        Finally
+            AppDomain.Unload(d)
+        End Try
+    End Function
+
+    ''' <summary>Once Form1 is shown, runs job on its thread, keeps the result, and closes Form1, which ends the start.</summary>
+    Private Shared Sub OnceShown(job As Func(Of String()))
+        Dim t As New Threading.Thread(Sub()
+                                          Dim f As Form1 = Nothing
+                                          Do While f Is Nothing
+                                              Threading.Thread.Sleep(50)
+                                              f = Application.OpenForms.OfType(Of Form1).FirstOrDefault()
+                                          Loop
+                                          f.Invoke(Sub()
+                                                       Try
+                                                           AppDomain.CurrentDomain.SetData("result", job())
+                                                       Catch ex As Exception
+                                                           AppDomain.CurrentDomain.SetData("error", ex.ToString())
+                                                       End Try
+                                                       f.Close()
+                                                   End Sub)
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
+    End Sub
+
+    Private Shared Sub SaveAtStart()
+        OnceShown(Function() Array.ConvertAll(Flip(Function(s) s.cmdSave), Function(b) CStr(b)))
+    End Sub
+
+    Private Shared Sub ReadAtStart()
+        OnceShown(Function() Stored())
+    End Sub
+
     <Fact>
-    Sub SaveStoresEachBoxAndTheFont()
+    Sub SaveStoresEachBoxAndTheFontForTheNextStart()
         Run(Sub()
-                Assert.Equal({True, False, True, False, True, False, True, True, False}, Flip(Function(s) s.cmdSave))
-                Dim font As String = Global.LordaRix.My.Settings.Font.Name & ",14"
-                Global.LordaRix.My.Settings.Reload()
-                Assert.Equal({"False", "True", "False", "True", "False", "True", "False", "False", "True", font, "<br>"}, Stored())
+                Assert.Equal({"True", "False", "True", "False", "True", "False", "True", "True", "False"}, Start(AddressOf SaveAtStart))
+                Assert.Equal({"False", "True", "False", "True", "False", "True", "False", "False", "True", FontFamily.GenericSansSerif.Name & ",14", "<br>"},
+                             Start(AddressOf ReadAtStart))
             End Sub)
     End Sub
 
