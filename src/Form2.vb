@@ -76,7 +76,7 @@ Public Class Form2
                 Dim text As String
 
 
-                blogListReader = New System.IO.StreamReader(blogListFname, System.Text.Encoding.Default)
+                blogListReader = New System.IO.StreamReader(blogListFname, System.Text.Encoding.GetEncoding("shift_jis"))
                 text = blogListReader.ReadToEnd()
 
                 ' The new name goes at the end of the list as its own CRLF-ended line.
@@ -108,7 +108,7 @@ Public Class Form2
                     System.IO.Directory.Move(oldDir, newDir)
 
 
-                    tempSr = New System.IO.StreamReader(blogListFname, System.Text.Encoding.Default)
+                    tempSr = New System.IO.StreamReader(blogListFname, System.Text.Encoding.GetEncoding("shift_jis"))
                     Do Until tempSr.Peek < 0
                         Dim Templine As String
 

@@ -74,6 +74,7 @@ Public Class Form3
             ePos = e
 
             g.Dispose()
+            p.Dispose()
         End If
     End Sub
 
@@ -86,8 +87,9 @@ Public Class Form3
     End Sub
 
     Private Sub PictureBox1_MouseUp(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseUp
-        PictureBox2.Image = New Bitmap(300, 300)
-        Dim g2 As Graphics = Graphics.FromImage(PictureBox2.Image)
+        ' A release that crops nothing keeps the earlier crop; the frame is drawn on the screen only.
+        If PictureBox2.Image Is Nothing Then PictureBox2.Image = New Bitmap(300, 300)
+        Dim g2 As Graphics = PictureBox2.CreateGraphics()
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
             'ドラッグ終了
 
@@ -104,6 +106,7 @@ Public Class Form3
                 g2.DrawRectangle(p, sPos.X, sPos.Y, (ePos.X - sPos.X), ePos.Y - sPos.Y)
             End If
             g2.Dispose()
+            p.Dispose()
 
             Dim sHeight As Integer
             If chkFix.Checked = True Then
@@ -140,6 +143,8 @@ Public Class Form3
                 g3.Dispose()
             End With
 
+        Else
+            g2.Dispose()
         End If
 
         PictureBox3.Height = CInt(txtSH.Text)
@@ -150,6 +155,7 @@ Public Class Form3
         Dim g4 As Graphics = Graphics.FromImage(PictureBox3.Image)
         Dim r2 As New RectangleF(0, 0, CInt(txtSW.Text), CInt(txtSH.Text))
         g4.DrawImage(PictureBox2.Image, r2)
+        g4.Dispose()
     End Sub
 
     Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -355,19 +355,19 @@ Module Module1
     Function GetCateNameFromID(sBlogName As String, sCateID As String)
         Dim sSave As Object = ""
         Dim sSaveTmp As String = ""
-        Dim readData As New System.IO.StreamReader(sBlogName, System.Text.Encoding.Default)
+        Using readData As New System.IO.StreamReader(sBlogName, System.Text.Encoding.Default)
 
-        Do Until readData.Peek() < 0
-            Dim stReadLine As String = readData.ReadLine()
-            Dim sKey() As String = stReadLine.Split(New Char() {":"c})
+            Do Until readData.Peek() < 0
+                Dim stReadLine As String = readData.ReadLine()
+                Dim sKey() As String = stReadLine.Split(New Char() {":"c})
 
-            If sKey(0) = "2" AndAlso sCateID = sKey(2) Then
-                sSaveTmp = sKey(1)
-                Exit Do
-            End If
+                If sKey(0) = "2" AndAlso sCateID = sKey(2) Then
+                    sSaveTmp = sKey(1)
+                    Exit Do
+                End If
 
-        Loop
-        readData.Close()
+            Loop
+        End Using
         sSave = sSaveTmp
         Return sSave
 

@@ -162,8 +162,8 @@ Public Class TableMake
 
   Private Sub gridTable_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles gridTable.PreviewKeyDown
     If (e.Modifiers And Keys.Control) = Keys.Control _
-      And e.KeyData = Keys.V Then
-      Console.WriteLine("Shiftキーが押されています。")
+      And e.KeyCode = Keys.V Then
+      Console.WriteLine("Ctrlキーが押されています。")
     End If
 
   End Sub

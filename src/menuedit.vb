@@ -186,6 +186,8 @@ Public Class menuedit
     End Sub
 
     Private Sub cmdEdit_Click(sender As Object, e As EventArgs) Handles cmdEdit.Click
+        ' After cmdClear no row is selected, and the current cell's row is not the one to update.
+        If gridMenu.SelectedRows.Count = 0 Then Exit Sub
         If InputChk() = False Then
             Exit Sub
         End If
@@ -210,6 +212,7 @@ Public Class menuedit
     End Sub
 
     Private Sub cmdDel_Click(sender As Object, e As EventArgs) Handles cmdDel.Click
+        If gridMenu.CurrentCell Is Nothing Then Exit Sub
         Dim ret As DialogResult = MessageBox.Show(("以下の項目を削除していいですか？" & vbCrLf &
                     "項目：") + gridMenu.Item("項目", gridMenu.CurrentCell.RowIndex).Value,
                     "更新",
@@ -228,7 +231,7 @@ Public Class menuedit
     End Sub
 
     Private Sub cmdUp_Click(sender As Object, e As EventArgs) Handles cmdUp.Click
-        If gridMenu.CurrentRow.Index = 0 Then Exit Sub
+        If gridMenu.CurrentRow Is Nothing OrElse gridMenu.CurrentRow.Index = 0 Then Exit Sub
         ' Holds one row's cell values during the swap. Only the three columns are used.
         Dim s(50) As String
 
@@ -247,7 +250,7 @@ Public Class menuedit
     End Sub
 
     Private Sub cmdDown_Click(sender As Object, e As EventArgs) Handles cmdDown.Click
-        If gridMenu.CurrentRow.Index = gridMenu.RowCount - 1 Then Exit Sub
+        If gridMenu.CurrentRow Is Nothing OrElse gridMenu.CurrentRow.Index = gridMenu.RowCount - 1 Then Exit Sub
         Dim s(50) As String
         For i As Integer = 0 To gridMenu.ColumnCount - 1
             s(i) = gridMenu.Rows(gridMenu.CurrentRow.Index).Cells(i).Value

@@ -27,7 +27,7 @@ Public Class ruigo
             gridViewRuigo.RowHeadersVisible = False
             tblRuigo.Columns.Add(New DataColumn("フラグ"))
             tblRuigo.Columns.Add(New DataColumn("類語"))
-            Dim sURL As String = My.Settings.RuigoURL + Module1.sRuigoWord
+            Dim sURL As String = My.Settings.RuigoURL + Uri.EscapeDataString(Module1.sRuigoWord)
             Dim sSource As String = GetWeb(sURL, "")
             Dim sTmp As String = sSource
             ' GetRuigo writes rows by this counter, so it must be zero before the first section.

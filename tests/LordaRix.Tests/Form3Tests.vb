@@ -15,8 +15,8 @@ Public Class Form3Tests
         Return bmp
     End Function
 
-    Private Shared Sub Mouse(pb As PictureBox, name As String, x As Integer, y As Integer)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pb, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    Private Shared Sub Mouse(pb As PictureBox, name As String, x As Integer, y As Integer, Optional button As MouseButtons = MouseButtons.Left)
+        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pb, {New MouseEventArgs(button, 1, x, y, 0)})
     End Sub
 
     ''' <summary>
@@ -54,6 +54,12 @@ Public Class Form3Tests
                 f = Crop(True, 150, 40)
                 AssertCutOut(f.PictureBox2.Image, 140, 90)
                 Assert.Equal(New Size(280, 180), f.PictureBox3.Image.Size)
+
+                ' A right click, or a click too short to crop, keeps the crop.
+                Mouse(f.PictureBox1, "OnMouseUp", 50, 50, MouseButtons.Right)
+                Mouse(f.PictureBox1, "OnMouseDown", 30, 30)
+                Mouse(f.PictureBox1, "OnMouseUp", 30, 30)
+                AssertCutOut(f.PictureBox2.Image, 140, 90)
             End Sub)
     End Sub
 

@@ -38,6 +38,12 @@ Public Class MenuEditTests
                 Modal(Of menuedit)(AddressOf open.PerformClick,
                     Sub(m)
                         Assert.Equal(mode = "editor1", m.txtNaiyou2.Visible)
+                        ' With no entry chosen, the buttons that change one do nothing.
+                        m.txtKoumoku.Text = "x"
+                        m.txtNaiyou1.Text = "x"
+                        For Each button As Button In {m.cmdEdit, m.cmdDel, m.cmdUp, m.cmdDown}
+                            Assert.Empty(Messages(DialogResult.Yes, AddressOf button.PerformClick))
+                        Next
                         Assert.Equal({"項目を入力してください。"}, Add(m, " ", "x", ""))
                         Assert.Equal({"内容入力してください。"}, Add(m, "x", " ", ""))
                         For Each item As String In {"A", "B", "C"}
@@ -57,6 +63,10 @@ Public Class MenuEditTests
                         Assert.Equal("B|B1|" & second("B2"), Entries(file)(1))
                         Messages(DialogResult.Yes, AddressOf m.cmdEdit.PerformClick)
                         Assert.Equal("B'|B'1|" & second("B'2"), Entries(file)(1))
+                        m.txtKoumoku.Text = "D"
+                        m.txtNaiyou1.Text = "D1"
+                        Assert.Empty(Messages(DialogResult.Yes, AddressOf m.cmdEdit.PerformClick))
+                        Assert.Equal({"A", "B'", "C"}, Entries(file).Select(Function(e) e.Split("|"c)(0)))
 
                         Choose(m, 0)
                         Messages(DialogResult.Yes, AddressOf m.cmdDel.PerformClick)
