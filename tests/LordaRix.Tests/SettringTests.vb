@@ -53,24 +53,22 @@ Public Class SettringTests
         End Try
     End Function
 
-    ''' <summary>Once Form1 is shown, runs job on its thread, keeps the result, and closes Form1, which ends the start.</summary>
+    ''' <summary>
+    ''' Once the start's message loop first idles, with Form1 shown and loaded, runs job there, keeps the result, and closes
+    ''' Form1, which ends the start.
+    ''' </summary>
     Private Shared Sub OnceShown(job As Func(Of String()))
-        Dim t As New Threading.Thread(Sub()
-                                          Dim f As Form1 = Nothing
-                                          Do While f Is Nothing
-                                              Threading.Thread.Sleep(50)
-                                              f = Application.OpenForms.OfType(Of Form1).FirstOrDefault()
-                                          Loop
-                                          f.Invoke(Sub()
-                                                       Try
-                                                           AppDomain.CurrentDomain.SetData("result", job())
-                                                       Catch ex As Exception
-                                                           AppDomain.CurrentDomain.SetData("error", ex.ToString())
-                                                       End Try
-                                                       f.Close()
-                                                   End Sub)
-                                      End Sub) With {.IsBackground = True}
-        t.Start()
+        Dim idle As EventHandler = Nothing
+        idle = Sub()
+                   RemoveHandler Application.Idle, idle
+                   Try
+                       AppDomain.CurrentDomain.SetData("result", job())
+                   Catch ex As Exception
+                       AppDomain.CurrentDomain.SetData("error", ex.ToString())
+                   End Try
+                   Application.OpenForms.OfType(Of Form1).Single().Close()
+               End Sub
+        AddHandler Application.Idle, idle
     End Sub
 
     Private Shared Sub SaveAtStart()
