@@ -63,10 +63,10 @@ Public Class Form3
             If chkFix.Checked = True Then
                 ' Height is tied to width in the ratio txtSH / txtSW. With 180/280 ≈ 0.643, a drag
                 ' 140 px wide gives a height of 90 px.
-                Dim zzzz As Single = CInt(txtSH.Text) / CInt(txtSW.Text)
+                Dim sRatio As Single = CInt(txtSH.Text) / CInt(txtSW.Text)
                 ' ePos still holds the point from the previous move, so the rectangle trails the
                 ' cursor by one event.
-                g.DrawRectangle(p, CSng(sPos.X), CSng(sPos.Y), CSng(ePos.X - sPos.X), CSng((ePos.X - sPos.X) * zzzz))
+                g.DrawRectangle(p, sPos.X, sPos.Y, ePos.X - sPos.X, (ePos.X - sPos.X) * sRatio)
             Else
                 g.DrawRectangle(p, sPos.X, sPos.Y, (ePos.X - sPos.X), ePos.Y - sPos.Y)
             End If
@@ -100,8 +100,8 @@ Public Class Form3
 
 
             If chkFix.Checked = True Then
-                Dim zzzz As Single = CInt(txtSH.Text) / CInt(txtSW.Text)
-                g2.DrawRectangle(p, CSng(sPos.X), CSng(sPos.Y), CSng(ePos.X - sPos.X), CSng((ePos.X - sPos.X) * zzzz))
+                Dim sRatio As Single = CInt(txtSH.Text) / CInt(txtSW.Text)
+                g2.DrawRectangle(p, sPos.X, sPos.Y, ePos.X - sPos.X, (ePos.X - sPos.X) * sRatio)
             Else
                 g2.DrawRectangle(p, sPos.X, sPos.Y, (ePos.X - sPos.X), ePos.Y - sPos.Y)
             End If
@@ -110,8 +110,8 @@ Public Class Form3
 
             Dim sHeight As Integer
             If chkFix.Checked = True Then
-                Dim zzzz As Single = CInt(txtSH.Text) / CInt(txtSW.Text)
-                sHeight = CInt((ePos.X - sPos.X) * zzzz)
+                Dim sRatio As Single = CInt(txtSH.Text) / CInt(txtSW.Text)
+                sHeight = CInt((ePos.X - sPos.X) * sRatio)
             Else
                 sHeight = ePos.Y - sPos.Y
             End If
@@ -127,8 +127,8 @@ Public Class Form3
             'PictureBox2
             With PictureBox2
                 If chkFix.Checked = True Then
-                    Dim zzzz As Single = CInt(txtSH.Text) / CInt(txtSW.Text)
-                    .Image = New Bitmap(ePos.X - sPos.X, CInt((ePos.X - sPos.X) * zzzz))
+                    Dim sRatio As Single = CInt(txtSH.Text) / CInt(txtSW.Text)
+                    .Image = New Bitmap(ePos.X - sPos.X, CInt((ePos.X - sPos.X) * sRatio))
                 Else
                     .Image = New Bitmap(ePos.X - sPos.X, ePos.Y - sPos.Y)
                 End If
