@@ -17,29 +17,29 @@ Public Class menuedit
                 Me.Text = "エディターコンボの編集"
                 sLayoutType = "2"
         End Select
-        ' Layout "2" grows txtNaiyou1 by Z. With Z = 120, a height of 19 becomes 139. txtNaiyou2
-        ' gets the same height and moves down by Z, for example from top 333 to 453. The buttons
-        ' and the form move or grow by 2 * Z = 240, so a button at 372 ends at 612. The grid and
-        ' the up and down buttons stay where they are.
+        ' Layout "2" grows txtNaiyou1 by nKakuchou. With nKakuchou = 120, a height of 19 becomes
+        ' 139. txtNaiyou2 gets the same height and moves down by nKakuchou, for example from top 333
+        ' to 453. The buttons and the form move or grow by 2 * nKakuchou = 240, so a button at 372
+        ' ends at 612. The grid and the up and down buttons stay where they are.
         Select Case sLayoutType
             Case "1"
                 txtNaiyou2.Visible = False
                 lblNaiyou2.Visible = False
             Case "2"
-                Dim Z As Integer = 120
+                Dim nKakuchou As Integer = 120
                 txtNaiyou1.Multiline = True
-                txtNaiyou1.Height = txtNaiyou1.Height + Z
-                Me.Height = Me.Height + Z * 2
+                txtNaiyou1.Height = txtNaiyou1.Height + nKakuchou
+                Me.Height = Me.Height + nKakuchou * 2
 
                 txtNaiyou2.Multiline = True
                 txtNaiyou2.Height = txtNaiyou1.Height
-                txtNaiyou2.Top = txtNaiyou2.Top + Z
-                lblNaiyou2.Top = lblNaiyou2.Top + Z
-                cmdClear.Top = cmdClear.Top + Z * 2
-                cmdAdd.Top = cmdAdd.Top + Z * 2
-                cmdEdit.Top = cmdEdit.Top + Z * 2
-                cmdDel.Top = cmdDel.Top + Z * 2
-                cmdEnd.Top = cmdEnd.Top + Z * 2
+                txtNaiyou2.Top = txtNaiyou2.Top + nKakuchou
+                lblNaiyou2.Top = lblNaiyou2.Top + nKakuchou
+                cmdClear.Top = cmdClear.Top + nKakuchou * 2
+                cmdAdd.Top = cmdAdd.Top + nKakuchou * 2
+                cmdEdit.Top = cmdEdit.Top + nKakuchou * 2
+                cmdDel.Top = cmdDel.Top + nKakuchou * 2
+                cmdEnd.Top = cmdEnd.Top + nKakuchou * 2
         End Select
         SetMenuTbl()
     End Sub
