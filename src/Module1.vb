@@ -353,8 +353,7 @@ Module Module1
     ''' whose third field equals sCateID, else "".
     ''' </summary>
     Function GetCateNameFromID(sBlogName As String, sCateID As String)
-        Dim sSave As Object = ""
-        Dim sSaveTmp As String = ""
+        Dim sSave As String = ""
         Using readData As New System.IO.StreamReader(sBlogName, System.Text.Encoding.Default)
 
             Do Until readData.Peek() < 0
@@ -362,13 +361,12 @@ Module Module1
                 Dim sKey() As String = stReadLine.Split(New Char() {":"c})
 
                 If sKey(0) = "2" AndAlso sCateID = sKey(2) Then
-                    sSaveTmp = sKey(1)
+                    sSave = sKey(1)
                     Exit Do
                 End If
 
             Loop
         End Using
-        sSave = sSaveTmp
         Return sSave
 
     End Function

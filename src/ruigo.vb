@@ -29,12 +29,11 @@ Public Class ruigo
             tblRuigo.Columns.Add(New DataColumn("類語"))
             Dim sURL As String = My.Settings.RuigoURL + Uri.EscapeDataString(Module1.sRuigoWord)
             Dim sSource As String = GetWeb(sURL, "")
-            Dim sTmp As String = sSource
             ' GetRuigo writes rows by this counter, so it must be zero before the first section.
             iTblRowCnt = 0
             tblRuigo.Clear()
-            GetRuigo(sTmp, "開始 日本語WordNet(類語)", "終了 日本語WordNet(類語)", "<td class=nwntsL>", "<td class=nwntsR>")
-            GetRuigo(sTmp, "開始 Weblio類語辞書", "終了 Weblio類語辞書", "<td class=wrugjL>", "<td class=wrugjR>")
+            GetRuigo(sSource, "開始 日本語WordNet(類語)", "終了 日本語WordNet(類語)", "<td class=nwntsL>", "<td class=nwntsR>")
+            GetRuigo(sSource, "開始 Weblio類語辞書", "終了 Weblio類語辞書", "<td class=wrugjL>", "<td class=wrugjR>")
             gridViewRuigo.DataSource = tblRuigo
             gridViewRuigo.Columns("フラグ").Visible = False
         Catch ex As Exception
